@@ -85,7 +85,8 @@ Public Class nhap
         ds.Dispose()
         ds.Clear()
         con.Close()
-        Me.Close()
+        ' Closed as the dialog it is: under Mono, Close would check every field once more.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub First_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles First.Click
@@ -325,6 +326,8 @@ Public Class nhap
         Next i
         Call ShowData(CurrentRow)
         thung.Visible = False
+        ' Unbound while hidden, so that Ghi and Xóa refill the table with no grid on it.
+        dluoi.DataSource = Nothing
     End Sub
 
     Private Sub Bthem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bthem.Click
@@ -465,9 +468,13 @@ Public Class nhap
         Catch ex As Exception
             MsgBox("Dữ liệu chưa hợp lệ!")
         End Try
+        ' Under Mono the grid loses a table that is emptied and filled again while bound to it,
+        ' so it is bound afresh.
+        dluoi.DataSource = Nothing
         ds.Clear()
         da = New OleDbDataAdapter(msql, con)
         da.Fill(ds, _bang)
+        dluoi.DataSource = ds.Tables(_bang)
         con.Close()
         cmd.Dispose()
         MsgBox("Một bản ghi đã được cập nhật!")
@@ -490,9 +497,11 @@ Public Class nhap
             Catch ex As Exception
                 MsgBox("Dữ liệu chưa hợp lệ!")
             End Try
+            dluoi.DataSource = Nothing
             ds.Clear()
             da = New OleDbDataAdapter(msql, con)
             da.Fill(ds, _bang)
+            dluoi.DataSource = ds.Tables(_bang)
             da.Dispose()
             con.Close()
             cmd.Dispose()

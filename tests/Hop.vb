@@ -7,7 +7,7 @@ Imports System.Runtime.ExceptionServices
 Module Hop
     Public Thongbao As New List(Of String)
     Public Thumuc As String
-    Private ReadOnly cho As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Public ReadOnly Cho As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private loi As ExceptionDispatchInfo
     Private WithEvents dongho As New Timer With {.Interval = 20}
 
@@ -22,19 +22,19 @@ Module Hop
         Next
         Khoidong(Thumuc & "\")
         Thongbao.Clear()
-        cho.Clear()
+        Cho.Clear()
         loi = Nothing
         dongho.Start()
     End Sub
 
     ' The next window of type T to open is handed to viec, inside its own modal loop.
     Sub Khi(Of T As Form)(ByVal viec As Action(Of T))
-        cho.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) viec(DirectCast(f, T))))
+        Cho.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) viec(DirectCast(f, T))))
     End Sub
 
     ' The next InputBox is answered with traloi.
     Sub Traloi(ByVal traloi As String)
-        cho.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+        Cho.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any(),
             Sub(f)
                 f.Controls.OfType(Of TextBox).First().Text = traloi
@@ -49,7 +49,7 @@ Module Hop
         Dim l As ExceptionDispatchInfo = loi
         loi = Nothing
         If l IsNot Nothing Then l.Throw()
-        Assert.IsEmpty(cho, "a window waited for did not open")
+        Assert.IsEmpty(Cho, "a window waited for did not open")
     End Sub
 
     ' Message boxes are noted and closed; a window someone waits for is handed over.
@@ -61,10 +61,10 @@ Module Hop
                 f.Close()
                 Continue For
             End If
-            Dim k As Integer = cho.FindIndex(Function(c) c.Key(f))
+            Dim k As Integer = Cho.FindIndex(Function(c) c.Key(f))
             If k < 0 Then Continue For
             Dim viec As Action(Of Form) = cho(k).Value
-            cho.RemoveAt(k)
+            Cho.RemoveAt(k)
             ' Run from the window's own loop, not in this tick, so that the timer goes on
             ' ticking for the windows that viec opens.
             f.BeginInvoke(Sub()
@@ -72,10 +72,6 @@ Module Hop
                                   viec(f)
                               Catch ex As Exception
                                   loi = ExceptionDispatchInfo.Capture(ex)
-                                  ' Closed with no more checks of the fields.
-                                  For Each o As Control In f.Controls
-                                      o.CausesValidation = False
-                                  Next
                                   f.DialogResult = DialogResult.Abort
                               End Try
                           End Sub)

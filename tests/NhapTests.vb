@@ -69,3 +69,89 @@ Public Class NhapKiemTests
         Bam(c.Bnhap)
     End Sub
 End Class
+
+Public Class NhapThaoTacTests
+    <SetUp>
+    Public Sub Moi()
+        Hop.Moi()
+        Bang("0321", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',1,10,1,1,1,1,1),('01',2,20,2,2,2,2,2),('02',1,30,3,3,3,3,3)")
+    End Sub
+
+    <Test>
+    Public Sub Them_va_don_vi_moi_ghi_ban_ghi_dang_nhap()
+        Dim c As Chinh = Mo("3", "2021", 0)
+        Khi(Of nhap)(Sub(f)
+                         f.dv.Text = "01"
+                         f.Tdong.Text = "1"
+                         f.TextBox1.Text = "5"
+                         f.Bthem.PerformClick()
+                         Assert.AreEqual({"01", "", ""}, {f.dv.Text, f.Tdong.Text, f.TextBox1.Text})
+                         f.Tdong.Text = "2"
+                         f.TextBox1.Text = "6"
+                         f.themdv.PerformClick()
+                         Assert.AreEqual({"", "", ""}, {f.dv.Text, f.Tdong.Text, f.TextBox1.Text})
+                         f.dv.Text = "02"
+                         f.Tdong.Text = "1"
+                         f.ExitNow.PerformClick()
+                     End Sub)
+        Bam(c.Bnhap)
+        Dim t As DataTable = Bang("0321", "select dv||'/'||dong||'/'||C3 from hdata order by id")
+        Assert.AreEqual({"01/1/5.0", "01/2/6.0", "02/1/0.0"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Sub
+
+    <Test>
+    Public Sub Di_qua_cac_ban_ghi_va_xoa()
+        Dim c As Chinh = Mo("3", "2021", 1)
+        Khi(Of nhap)(Sub(f)
+                         Assert.AreEqual("10", f.TextBox1.Text)
+                         f.Previous.PerformClick()
+                         f.Forward.PerformClick()
+                         Assert.AreEqual("20", f.TextBox1.Text)
+                         f.Last.PerformClick()
+                         Assert.AreEqual("30", f.TextBox1.Text)
+                         f.Forward.PerformClick()
+                         Assert.AreEqual({"Bản ghi đầu!", "Bản ghi cuối!"}, Thongbao)
+                         f.Bxoa.PerformClick()
+                         Assert.AreEqual("10", f.TextBox1.Text)
+                         f.First.PerformClick()
+                         f.ExitNow.PerformClick()
+                     End Sub)
+        Bam(c.Bnhap)
+        Assert.AreEqual(2, Bang("0321", "select * from tdata").Rows.Count)
+        Assert.AreEqual("Một bản ghi đã bị xoá!", Thongbao.Last)
+    End Sub
+
+    <Test>
+    Public Sub Luoi_loc_ghi_them_xoa_va_quay_lai()
+        Dim c As Chinh = Mo("3", "2021", 1)
+        Khi(Of nhap)(Sub(f)
+                         f.Bshowdata.PerformClick()
+                         Assert.IsTrue(f.thung.Visible)
+                         f.ldv.Text = "01"
+                         f.ldong.Text = "2"
+                         f.Button1.PerformClick()
+                         Assert.AreEqual("20", f.dluoi.Rows(0).Cells(2).Value.ToString)
+                         Assert.IsTrue(f.dluoi.Rows(1).IsNewRow)
+                         f.dluoi.CurrentCell = f.dluoi.Rows(0).Cells(2)
+                         f.dluoi.Rows(0).Cells(2).Value = 25
+                         f.Button2.PerformClick()
+                         f.ldv.Text = ""
+                         f.ldong.Text = ""
+                         f.Button1.PerformClick()
+                         CType(f.dluoi.DataSource, DataTable).Rows.Add("03", 1, 7, Nothing, 1, 1, 1, 1)
+                         f.dluoi.CurrentCell = f.dluoi.Rows(3).Cells(0)
+                         f.Button2.PerformClick()
+                         f.dluoi.CurrentCell = f.dluoi.Rows(2).Cells(0)
+                         f.Button3.PerformClick()
+                         f.dluoi.CurrentCell = f.dluoi.Rows(0).Cells(0)
+                         f.bthungt.PerformClick()
+                         Assert.IsFalse(f.thung.Visible)
+                         Assert.AreEqual("10", f.TextBox1.Text)
+                         f.ExitNow.PerformClick()
+                     End Sub)
+        Bam(c.Bnhap)
+        Dim t As DataTable = Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C4 from tdata order by id")
+        Assert.AreEqual({"01/1/10.0/1.0", "01/2/25.0/2.0", "03/1/7.0/0.0"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!"}, Thongbao)
+    End Sub
+End Class
