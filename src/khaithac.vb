@@ -177,9 +177,9 @@ Public Class khaithac
             If nam > 0 Then
                 ' nam > 0 only in 6- or 12-month mode, where tthang holds 13 or 14.
                 If tthang = 13 Then
-                    rptParam = New ReportParameter("thoigian", "6 tháng " + Str(tnam))
+                    rptParam = New ReportParameter("thoigian", "6 tháng " + tnam.ToString)
                 Else
-                    rptParam = New ReportParameter("thoigian", "12 tháng " + Str(tnam))
+                    rptParam = New ReportParameter("thoigian", "12 tháng " + tnam.ToString)
                 End If
                 loi = ""
             Else
@@ -228,25 +228,25 @@ Public Class khaithac
         ReportViewer1.Reset()
     End Sub
 
-    Private Sub Ttuthang_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Ttuthang_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Ttuthang.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ChrW(Keys.Back) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Ttunam_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Ttunam_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Ttunam.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ChrW(Keys.Back) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Tdenthang_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Tdenthang_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Tdenthang.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ChrW(Keys.Back) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Tdennam_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Tdennam_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Tdennam.KeyPress
         If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ChrW(Keys.Back) Then
             e.Handled = True
         End If

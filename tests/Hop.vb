@@ -98,6 +98,11 @@ Module Hop
         Return kq
     End Function
 
+    ' The lines that a report viewer shows.
+    Function Baocao(ByVal viewer As Control) As String()
+        Return viewer.Controls(0).Text.Replace(vbCr, "").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ' The main window, opened for a period and level as a user sets them.
     Function Mo(ByVal thang As String, ByVal nam As String, ByVal cap As Integer) As Chinh
         Dim c As Chinh = Global.b14.My.MyProject.Forms.Chinh
