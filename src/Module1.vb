@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Module Module1
-    ' Program folder, ending in "\": holds chung\chung.mdb, data\ and b14\*.rdlc.
+    ' Program folder, ending in "\" ("/" under Mono, where a backslash handed to Notepad is lost):
+    ' holds chung\chung.mdb, data\ and b14\*.rdlc.
     Public _thumuc As String
     Public _bieu As String = "14"
     ' The unit's settings, from the one row of table thongtin in chung.mdb.
@@ -21,7 +22,7 @@ Module Module1
     Public Const _nguon As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
 
     Sub Main()
-        Khoidong(Application.StartupPath & "\")
+        Khoidong(Application.StartupPath & IO.Path.DirectorySeparatorChar)
         Application.Run(Chinh)
     End Sub
 

@@ -1,7 +1,7 @@
 ' Stand-in for the report viewer (Microsoft.Reporting.WinForms), which no package registry serves.
 ' Only the members that b14 calls. Like the real one it reads the .rdlc at ReportPath, and fails
 ' where the file is missing or a parameter is not declared in it; it shows plainly the parameter
-' values and the rows of the data source that the report's data set names, with its fields.
+' values and, as a table, the rows of the data source that the report's data set names.
 Imports System.Xml.Linq
 
 Namespace Global.Microsoft.Reporting.WinForms
@@ -92,10 +92,13 @@ Namespace Global.Microsoft.Reporting.WinForms
                 Dim truong As List(Of String) = tap.Descendants().Where(Function(x) x.Name.LocalName = "DataField").Select(Function(x) x.Value).ToList()
                 Dim nguon As ReportDataSource = LocalReport.DataSources.FirstOrDefault(Function(d) d.Name = ten)
                 If nguon Is Nothing Then Throw New InvalidOperationException("A data source instance has not been supplied for the data source '" & ten & "'.")
-                trinh.AppendLine()
-                trinh.AppendLine(String.Join(vbTab, truong))
+                Dim bang As New List(Of String()) From {truong.ToArray()}
                 For Each r As DataRow In CType(nguon.Value, DataTable).Rows
-                    trinh.AppendLine(String.Join(vbTab, truong.Select(Function(t) r(t).ToString)))
+                    bang.Add(truong.Select(Function(t) r(t).ToString).ToArray())
+                Next
+                trinh.AppendLine()
+                For Each o As String() In bang
+                    trinh.AppendLine(String.Join(" | ", o.Select(Function(x, i) x.PadRight(bang.Max(Function(b) b(i).Length)))))
                 Next
             Catch ex As Exception
                 trinh.AppendLine(ex.Message)

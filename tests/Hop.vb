@@ -20,7 +20,7 @@ Module Hop
             Directory.CreateDirectory(Path.GetDirectoryName(dich))
             File.Copy(tep, dich)
         Next
-        Khoidong(Thumuc & "\")
+        Khoidong(Thumuc & Path.DirectorySeparatorChar)
         Thongbao.Clear()
         Cho.Clear()
         loi = Nothing
@@ -98,9 +98,9 @@ Module Hop
         Return kq
     End Function
 
-    ' The lines that a report viewer shows.
+    ' The lines that a report viewer shows, the cells of its table parted by tabs.
     Function Baocao(ByVal viewer As Control) As String()
-        Return viewer.Controls(0).Text.Replace(vbCr, "").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Return viewer.Controls(0).Text.Replace(vbCr, "").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(d) String.Join(vbTab, d.Split("|"c).Select(Function(o) o.Trim))).ToArray()
     End Function
 
     ' The main window, opened for a period and level as a user sets them.
