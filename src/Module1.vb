@@ -91,7 +91,7 @@ Module Module1
         da.Dispose()
         cn.Close()
         _slqt = qt.Rows.Count
-        ReDim _mqt(_slqt), _mqtp(_slqt)
+        ReDim _mqt(_slqt - 1), _mqtp(_slqt - 1)
         For i As Integer = 0 To _slqt - 1
             _mqt(i) = qt.Rows(i)("mqt").ToString
             _mqtp(i) = qt.Rows(i)("mqtp").ToString

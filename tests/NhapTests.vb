@@ -43,6 +43,7 @@ Public Class NhapKiemTests
         Bang("0321", "select 1", "insert into hdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',2,1,1,1,1,1,1)")
         Dim c As Chinh = Mo("3", "2021", 0)
         Khi(Of nhap)(Sub(f)
+                         Assert.AreEqual("Thống kê cấp huyện", f.Text)
                          f.themdv.PerformClick()
                          f.dv.Text = "99"
                          f.Tdong.Focus()
