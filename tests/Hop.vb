@@ -78,24 +78,16 @@ Module Hop
         Next
     End Sub
 
-    ' The rows that sql selects from the file of period kythang ("0321"), made from mau.mdb if
-    ' missing; further statements run first.
-    Function Bang(ByVal kythang As String, ByVal sql As String, ByVal ParamArray lenh() As String) As DataTable
+    ' Runs sql on the file of period kythang ("0321"), made from mau.mdb if missing, and gives
+    ' the first column of the rows it selects.
+    Function Bang(ByVal kythang As String, ByVal sql As String) As String()
         Dim tep As String = Thumuc & "/data/B14" & kythang & ".t01"
         Dim kq As New DataTable
         If Not File.Exists(tep) Then File.Copy(Thumuc & "/data/mau.mdb", tep)
-        Using cn As New SqliteConnection("Data Source=" & tep)
-            cn.Open()
-            For Each l As String In lenh
-                Using c As New SqliteCommand(l, cn)
-                    c.ExecuteNonQuery()
-                End Using
-            Next
-            Using da As New SqliteDataAdapter(sql, cn)
-                da.Fill(kq)
-            End Using
+        Using cn As New SqliteConnection("Data Source=" & tep), da As New SqliteDataAdapter(sql, cn)
+            da.Fill(kq)
         End Using
-        Return kq
+        Return kq.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray()
     End Function
 
     ' The lines that a report viewer shows, the cells of its table parted by tabs.

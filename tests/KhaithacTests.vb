@@ -8,10 +8,10 @@ Public Class KhaithacTests
     <SetUp>
     Public Sub Moi()
         Hop.Moi()
-        Bang("1120", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,10,1,0,0,0,0),('02',1,20,2,0,0,0,0),('01',2,5,0,0,0,0,0)")
-        Bang("0221", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,1,1,0,0,0,0),('03',3,7,0,0,0,0,0)")
-        Bang("0521", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,100,0,0,0,0,0)")
-        Bang("1321", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('02',1,4,4,0,0,0,0)")
+        Bang("1120", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,10,1,0,0,0,0),('02',1,20,2,0,0,0,0),('01',2,5,0,0,0,0,0)")
+        Bang("0221", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,1,1,0,0,0,0),('03',3,7,0,0,0,0,0)")
+        Bang("0521", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,100,0,0,0,0,0)")
+        Bang("1321", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('02',1,4,4,0,0,0,0)")
         c = Mo("3", "2021", 1)
     End Sub
 

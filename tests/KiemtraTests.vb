@@ -6,7 +6,7 @@ Public Class KiemtraTests
 
     <Test>
     Public Sub Tong_hop_loi_va_notepad_liet_ke_moi_loai_loi()
-        Bang("0321", "select 1", "insert into hdata(dv,dong,C3,C4,C5,C6,C7,C8) values " &
+        Bang("0321", "insert into hdata(dv,dong,C3,C4,C5,C6,C7,C8) values " &
              "('99',1,0,0,0,0,0,0),('01',7,0,0,0,0,0,0),('01',2,0,0,0,0,0,0),('01',2,0,0,0,0,0,0)," &
              "('02',1,1,5,0,0,0,0),('03',1,5,0,0,0,0,0),('03',2,4,0,0,0,0,0),('03',3,3,0,0,0,0,0)")
         Dim c As Chinh = Mo("3", "2021", 0)
@@ -34,7 +34,7 @@ Public Class KiemtraTests
 
     <Test>
     Public Sub Luoi_ghi_lai_them_va_xoa()
-        Bang("0321", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,9,1,1,1,1,1),('02',1,8,1,1,1,1,1)")
+        Bang("0321", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,9,1,1,1,1,1),('02',1,8,1,1,1,1,1)")
         Dim c As Chinh = Mo("3", "2021", 1)
         Khi(Of kiemtra)(Sub(f)
                             f.Button5.PerformClick()
@@ -51,8 +51,7 @@ Public Class KiemtraTests
                             f.Button2.PerformClick()
                         End Sub)
         Bam(c.Bkiemtra)
-        Dim t As DataTable = Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C8 from tdata order by id")
-        Assert.AreEqual({"01/1/12.0/1.0", "03/2/0.0/0.0"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.AreEqual({"01/1/12.0/1.0", "03/2/0.0/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C8 from tdata order by id"))
         Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!"}, Thongbao)
     End Sub
 End Class

@@ -40,7 +40,7 @@ Public Class NhapKiemTests
 
     <Test>
     Public Sub Don_vi_va_dong_sai_bi_giu_lai()
-        Bang("0321", "select 1", "insert into hdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',2,1,1,1,1,1,1)")
+        Bang("0321", "insert into hdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',2,1,1,1,1,1,1)")
         Dim c As Chinh = Mo("3", "2021", 0)
         Khi(Of nhap)(Sub(f)
                          Assert.AreEqual("Thống kê cấp huyện", f.Text)
@@ -75,7 +75,7 @@ Public Class NhapThaoTacTests
     <SetUp>
     Public Sub Moi()
         Hop.Moi()
-        Bang("0321", "select 1", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',1,10,1,1,1,1,1),('01',2,20,2,2,2,2,2),('02',1,30,3,3,3,3,3)")
+        Bang("0321", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values('01',1,10,1,1,1,1,1),('01',2,20,2,2,2,2,2),('02',1,30,3,3,3,3,3)")
     End Sub
 
     <Test>
@@ -96,8 +96,7 @@ Public Class NhapThaoTacTests
                          f.ExitNow.PerformClick()
                      End Sub)
         Bam(c.Bnhap)
-        Dim t As DataTable = Bang("0321", "select dv||'/'||dong||'/'||C3 from hdata order by id")
-        Assert.AreEqual({"01/1/5.0", "01/2/6.0", "02/1/0.0"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.AreEqual({"01/1/5.0", "01/2/6.0", "02/1/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3 from hdata order by id"))
     End Sub
 
     <Test>
@@ -118,7 +117,7 @@ Public Class NhapThaoTacTests
                          f.ExitNow.PerformClick()
                      End Sub)
         Bam(c.Bnhap)
-        Assert.AreEqual(2, Bang("0321", "select * from tdata").Rows.Count)
+        Assert.AreEqual({"2"}, Bang("0321", "select count(*) from tdata"))
         Assert.AreEqual("Một bản ghi đã bị xoá!", Thongbao.Last)
     End Sub
 
@@ -151,8 +150,7 @@ Public Class NhapThaoTacTests
                          f.ExitNow.PerformClick()
                      End Sub)
         Bam(c.Bnhap)
-        Dim t As DataTable = Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C4 from tdata order by id")
-        Assert.AreEqual({"01/1/10.0/1.0", "01/2/25.0/2.0", "03/1/7.0/0.0"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.AreEqual({"01/1/10.0/1.0", "01/2/25.0/2.0", "03/1/7.0/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C4 from tdata order by id"))
         Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!"}, Thongbao)
     End Sub
 End Class
