@@ -11,8 +11,10 @@ Module Hop
     Private loi As ExceptionDispatchInfo
     Private WithEvents dongho As New Timer With {.Interval = 20}
 
-    ' Copies the data files made by the build into a new folder and starts Module1 on it.
+    ' Copies the data files made by the build into a new folder, in place of the last test's,
+    ' and starts Module1 on it.
     Sub Moi()
+        If Thumuc IsNot Nothing Then Directory.Delete(Thumuc, True)
         Dim goc As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "goc")
         Thumuc = Path.Combine(Path.GetTempPath(), "b14-" & Guid.NewGuid().ToString("N"))
         For Each tep As String In Directory.GetFiles(goc, "*", SearchOption.AllDirectories)
