@@ -29,7 +29,7 @@ Namespace Global.System.Data.OleDb
             Me.ConnectionString = connectionString
         End Sub
 
-        ' The file named by Data Source=, its backslashes turned into slashes.
+        ' A file's full path, the backslashes of its Windows form turned into slashes.
         Private Function Tep(ByVal duong As String) As String
             Return IO.Path.GetFullPath(duong.Trim.Replace("\", "/"))
         End Function
