@@ -175,9 +175,9 @@ Public Class nhap
                 da.Fill(ds, _bang)
                 da.Dispose()
                 con.Close()
-                ' After an insert, the form displays the last row of the reloaded table, but
-                ' CurrentRow is not changed here.
-                Call ShowData(ds.Tables(_bang).Rows().Count - 1)
+                ' After an insert, the form displays the last row of the reloaded table.
+                CurrentRow = ds.Tables(_bang).Rows().Count - 1
+                Call ShowData(CurrentRow)
             Else
                 ttmp = "update " & _bang & " set dv=?,dong=?"
                 For i As Integer = 1 To _sltruong
@@ -372,7 +372,8 @@ Public Class nhap
             da.Dispose()
             con.Close()
             ' After a delete, the first record is shown.
-            Call ShowData(0)
+            CurrentRow = 0
+            Call ShowData(CurrentRow)
         End If
     End Sub
 

@@ -6,11 +6,13 @@ Public Class NhapTests
 
     <Test>
     Public Sub Ghi_ban_ghi_moi_roi_mo_lai_thay_no()
+        Bang("0321", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values('02',4,5,0,0,0,0,0)")
         Dim c As Chinh = Mo("3", "2021", 1)
         Khi(Of nhap)(Sub(f)
                          Assert.AreEqual("Thống kê cấp tỉnh", f.Text)
                          Assert.AreEqual("C3", f.Label1.Text)
                          Assert.AreEqual("C8", f.Label6.Text)
+                         f.themdv.PerformClick()
                          f.dv.Text = "01"
                          Assert.AreEqual("Huyện An Bình", f.Ltendv.Text)
                          f.Tdong.Text = "4"
@@ -18,14 +20,22 @@ Public Class NhapTests
                          f.TextBox1.Text = "10"
                          f.TextBox2.Text = "4"
                          f.Bghi.PerformClick()
+                         ' The record just saved is the one shown, not taken for another.
+                         f.Tdong.Focus()
+                         f.TextBox1.Focus()
+                         Assert.IsEmpty(Thongbao)
+                         f.TextBox1.Text = "11"
+                         f.Bghi.PerformClick()
+                         Assert.AreEqual({"01", "11"}, {f.dv.Text, f.TextBox1.Text})
                          f.ExitNow.PerformClick()
                      End Sub)
         Bam(c.Bnhap)
         Assert.AreEqual("Tháng 3/2021", c.Lky.Text)
         Khi(Of nhap)(Sub(f)
+                         f.Last.PerformClick()
                          Assert.AreEqual("01", f.dv.Text)
                          Assert.AreEqual("4", f.Tdong.Text)
-                         Assert.AreEqual("10", f.TextBox1.Text)
+                         Assert.AreEqual("11", f.TextBox1.Text)
                          Assert.AreEqual("0", f.TextBox3.Text)
                          f.ExitNow.PerformClick()
                      End Sub)
@@ -80,7 +90,7 @@ Public Class NhapThaoTacTests
 
     <Test>
     Public Sub Them_va_don_vi_moi_ghi_ban_ghi_dang_nhap()
-        Dim c As Chinh = Mo("3", "2021", 0)
+        Dim c As Chinh = Mo("3", "2021", 2)
         Khi(Of nhap)(Sub(f)
                          f.dv.Text = "01"
                          f.Tdong.Text = "1"
@@ -96,7 +106,7 @@ Public Class NhapThaoTacTests
                          f.ExitNow.PerformClick()
                      End Sub)
         Bam(c.Bnhap)
-        Assert.AreEqual({"01/1/5.0", "01/2/6.0", "02/1/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3 from hdata order by id"))
+        Assert.AreEqual({"01/1/5.0/1", "01/2/6.0/2", "02/1/0.0/3"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||id from haicap order by id"))
     End Sub
 
     <Test>
@@ -113,6 +123,8 @@ Public Class NhapThaoTacTests
                          Assert.AreEqual({"Bản ghi đầu!", "Bản ghi cuối!"}, Thongbao)
                          f.Bxoa.PerformClick()
                          Assert.AreEqual("10", f.TextBox1.Text)
+                         f.Forward.PerformClick()
+                         Assert.AreEqual("20", f.TextBox1.Text)
                          f.First.PerformClick()
                          f.ExitNow.PerformClick()
                      End Sub)
