@@ -109,14 +109,17 @@ Public Class khaithac
             macot2 = "Mã đơn vị"
             sql = "select first(dv.noidung) as cot1,dv.ma as cot2"
             sql1 = " from [" & _thumuc & "chung\chung.mdb].[dv] dv left join " & _bang & " dulieu on dv.ma=dulieu.dv group by dv.ma"
-            If CInt(Tdong.Text) < 1 Or CInt(Tdong.Text) > _slhang Then
+            ' Val reads an empty box as 0, which the check turns away.
+            If Val(Tdong.Text) < 1 Or Val(Tdong.Text) > _slhang Then
+                cn.Close()
                 MsgBox("Chưa chọn đúng dòng cần khai thác!")
                 Exit Sub
             End If
         ElseIf giatri = "Khai thác theo cột" Then
             ' Data columns are numbered 3 to _sltruong+2, matching the C3... fields summed in the
             ' other modes.
-            If CInt(Tdong.Text) < 3 Or CInt(Tdong.Text) > _sltruong + 2 Then
+            If Val(Tdong.Text) < 3 Or Val(Tdong.Text) > _sltruong + 2 Then
+                cn.Close()
                 MsgBox("Chưa chọn đúng cột cần khai thác!")
                 Exit Sub
             End If
@@ -128,6 +131,7 @@ Public Class khaithac
             Next
             sql1 = " from [haicap] left join [" & _thumuc & "chung\chung.mdb].[dv] on haicap.dv=dv.ma group by haicap.dv"
         Else
+            cn.Close()
             Exit Sub
         End If
 
@@ -270,13 +274,13 @@ Public Class khaithac
         Try
             cm = New OleDbCommand(lenh, cn)
             cm.ExecuteNonQuery()
+            MsgBox("Đã thực hiện xong!")
         Catch ex As Exception
             ' On failure, the statement text is shown instead of the error.
             MsgBox(lenh)
         End Try
         cn.Close()
         cm.Dispose()
-        MsgBox("Đã thực hiện xong!")
 
     End Sub
 

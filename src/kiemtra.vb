@@ -50,6 +50,7 @@ Public Class kiemtra
         da.Dispose()
         ds.Dispose()
         cmd.Dispose()
+        cn.Close()
 
         loadluoi()
 
@@ -96,7 +97,13 @@ Public Class kiemtra
                 sqlS = "INSERT INTO inloi select dv,dong,'" & _mqt(i) & "' as loi from [" & _bang & "] where " & _mqt(i) & " " & _mqtp(i)
             End If
             cmd = New OleDbCommand(sqlS, cn)
-            cmd.ExecuteNonQuery()
+            Try
+                cmd.ExecuteNonQuery()
+            Catch
+                ' A rule that fails is still raised, with the file closed first.
+                cn.Close()
+                Throw
+            End Try
         Next
         cmd.Dispose()
         cn.Close()
@@ -139,6 +146,8 @@ Public Class kiemtra
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim cmd As OleDbCommand = New OleDbCommand
         Dim dr As DataGridViewRow
+        ' Before the grid is loaded, or on its new row, no record stands behind the row to save.
+        If dluoi.CurrentRow Is Nothing OrElse dluoi.CurrentRow.DataBoundItem Is Nothing Then Exit Sub
         dr = dluoi.Rows(dluoi.CurrentRow.Index)
 
         Dim cn As OleDbConnection
@@ -192,12 +201,12 @@ Public Class kiemtra
                 cmd.Parameters.AddWithValue("?", p)
             Next
             cmd.ExecuteNonQuery()
+            MsgBox("Một bản ghi đã được cập nhật!")
         Catch ex As Exception
             MsgBox("Dữ liệu chưa hợp lệ!")
         End Try
         cn.Close()
         cmd.Dispose()
-        MsgBox("Một bản ghi đã được cập nhật!")
         loadluoi()
     End Sub
     Sub loadluoi()
@@ -214,9 +223,9 @@ Public Class kiemtra
         s = s & ",id from " & _bang
         da = New OleDbDataAdapter(s, cn)
         da.Fill(ds, _bang)
-        ' When the table has no rows, the grid keeps whatever it showed before.
+        ' An empty table is shown too, so that a record just deleted does not stay in the grid.
+        dluoi.DataSource = ds.Tables(_bang)
         If ds.Tables(_bang).Rows.Count > 0 Then
-            dluoi.DataSource = ds.Tables(_bang)
             dluoi.Columns(0).Frozen = True
             dluoi.Columns(1).Frozen = True
             dluoi.Columns(0).DefaultCellStyle.BackColor = Color.AntiqueWhite
@@ -231,6 +240,7 @@ Public Class kiemtra
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim cmd As OleDbCommand = New OleDbCommand
         Dim dr As DataGridViewRow
+        If dluoi.CurrentRow Is Nothing OrElse dluoi.CurrentRow.DataBoundItem Is Nothing Then Exit Sub
         dr = dluoi.Rows(dluoi.CurrentRow.Index)
         Dim cn As OleDbConnection
         Dim sqlS As String = ""
@@ -244,12 +254,12 @@ Public Class kiemtra
                 cmd = New OleDbCommand(sqlS, cn)
                 cmd.Parameters.AddWithValue("?", dr.Cells(_sltruong + 2).Value)
                 cmd.ExecuteNonQuery()
+                MsgBox("Một bản ghi đã xóa!")
             Catch ex As Exception
                 MsgBox("Dữ liệu chưa hợp lệ!")
             End Try
             cn.Close()
             cmd.Dispose()
-            MsgBox("Một bản ghi đã xóa!")
             loadluoi()
         End If
     End Sub

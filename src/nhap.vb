@@ -166,7 +166,15 @@ Public Class nhap
                     ' upward.
                     cmd.Parameters.AddWithValue("C" & (i + 2).ToString, Controls.Item("textbox" & i.ToString).Text)
                 Next
-                cmd.ExecuteNonQuery()
+                Try
+                    cmd.ExecuteNonQuery()
+                Catch ex As Exception
+                    ' A save that the file refuses leaves the entry on the form, and the
+                    ' connection closed for the next try.
+                    con.Close()
+                    MsgBox("Dữ liệu chưa hợp lệ!")
+                    Exit Sub
+                End Try
                 cmd.Dispose()
                 ds.Dispose()
                 da.Dispose()
@@ -197,7 +205,13 @@ Public Class nhap
                     cmd.Parameters.AddWithValue("C" & (i + 2).ToString, Controls.Item("textbox" & i.ToString).Text)
                 Next
                 cmd.Parameters.AddWithValue("id", tid.Text)
-                cmd.ExecuteNonQuery()
+                Try
+                    cmd.ExecuteNonQuery()
+                Catch ex As Exception
+                    con.Close()
+                    MsgBox("Dữ liệu chưa hợp lệ!")
+                    Exit Sub
+                End Try
                 cmd.Dispose()
                 ds.Dispose()
                 da.Dispose()
@@ -315,10 +329,11 @@ Public Class nhap
 
     Private Sub bthungt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bthungt.Click
         Dim i As Integer
-        Dim row As DataGridViewRow = dluoi.Rows(dluoi.CurrentRow.Index)
+        Dim row As DataGridViewRow = dluoi.CurrentRow
         ' The grid may be filtered, so its row index can differ from the DataTable index; the
-        ' record is found again by id. If no id matches, CurrentRow keeps its old value.
-        Dim temp = row.Cells(_sltruong + 2).Value.ToString
+        ' record is found again by id. If no id matches, or no row is chosen (a filter that
+        ' matches none), CurrentRow keeps its old value.
+        Dim temp = If(row Is Nothing OrElse row.DataBoundItem Is Nothing, "", row.Cells(_sltruong + 2).Value.ToString)
         For i = 0 To ds.Tables(_bang).Rows.Count - 1
             If ds.Tables(_bang).Rows(i)("id").ToString = temp Then
                 CurrentRow = i
@@ -361,7 +376,13 @@ Public Class nhap
             con.Open()
             cmd = New OleDbCommand(ttmp, con)
             cmd.Parameters.AddWithValue("id", tid.Text)
-            cmd.ExecuteNonQuery()
+            Try
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                con.Close()
+                MsgBox("Dữ liệu chưa hợp lệ!")
+                Exit Sub
+            End Try
             cmd.Dispose()
             ds.Dispose()
             da.Dispose()
@@ -396,10 +417,12 @@ Public Class nhap
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' " true " leaves every row visible; the dong condition is appended with "and", so it
-        ' works with or without a unit filter.
+        ' works with or without a unit filter. A quote in the unit is doubled inside the quoted
+        ' value, and the row is read as a number (0 for text that is not one), which Str writes
+        ' with a point whatever the culture.
         Dim s As String = " true "
-        If ldv.Text <> Nothing Then s = " dv='" + ldv.Text + "'"
-        If ldong.Text <> Nothing Then s = s + " and dong=" + ldong.Text
+        If ldv.Text <> Nothing Then s = " dv='" + ldv.Text.Replace("'", "''") + "'"
+        If ldong.Text <> Nothing Then s = s + " and dong=" + Str(Val(ldong.Text))
         ds.Tables(_bang).DefaultView.RowFilter = s
         dluoi.Refresh()
     End Sub
@@ -407,6 +430,8 @@ Public Class nhap
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim cmd As New OleDbCommand
         Dim da As New OleDbDataAdapter
+        ' With no row chosen, or none with a record behind it (the new row), there is nothing to save.
+        If dluoi.CurrentRow Is Nothing OrElse dluoi.CurrentRow.DataBoundItem Is Nothing Then Exit Sub
         Dim row As DataGridViewRow = dluoi.Rows(dluoi.CurrentRow.Index)
         ' This replaces the form-level connection, so later calls open this new instance.
         con = New OleDbConnection(_fdata)
@@ -466,6 +491,7 @@ Public Class nhap
                 cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count.ToString, gt)
             Next
             cmd.ExecuteNonQuery()
+            MsgBox("Một bản ghi đã được cập nhật!")
         Catch ex As Exception
             MsgBox("Dữ liệu chưa hợp lệ!")
         End Try
@@ -478,10 +504,10 @@ Public Class nhap
         dluoi.DataSource = ds.Tables(_bang)
         con.Close()
         cmd.Dispose()
-        MsgBox("Một bản ghi đã được cập nhật!")
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If dluoi.CurrentRow Is Nothing OrElse dluoi.CurrentRow.DataBoundItem Is Nothing Then Exit Sub
         Dim row As DataGridViewRow = dluoi.Rows(dluoi.CurrentRow.Index)
         Dim ttmp As String
         Dim temp = row.Cells(_sltruong + 2).Value.ToString
@@ -495,6 +521,7 @@ Public Class nhap
                 cmd = New OleDbCommand(ttmp, con)
                 cmd.Parameters.AddWithValue("id", temp)
                 cmd.ExecuteNonQuery()
+                MsgBox("Một bản ghi đã xóa!")
             Catch ex As Exception
                 MsgBox("Dữ liệu chưa hợp lệ!")
             End Try
@@ -506,7 +533,6 @@ Public Class nhap
             da.Dispose()
             con.Close()
             cmd.Dispose()
-            MsgBox("Một bản ghi đã xóa!")
         End If
     End Sub
 

@@ -70,7 +70,9 @@ Public Class KhaithacTests
                              Assert.That(Baocao(f.ReportViewer1), Has.Member("thoigian: 12 tháng 2021"))
                              f.Tdong.Text = "9"
                              f.Bthuchien.PerformClick()
-                             Assert.AreEqual({"Chưa chọn đúng dòng cần khai thác!"}, Thongbao)
+                             f.Tdong.Text = ""
+                             f.Bthuchien.PerformClick()
+                             Assert.AreEqual({"Chưa chọn đúng dòng cần khai thác!", "Chưa chọn đúng dòng cần khai thác!"}, Thongbao)
                              f.Bthoat.PerformClick()
                          End Sub)
         Bam(c.Bkhaithac)
@@ -92,10 +94,12 @@ Public Class KhaithacTests
                              f.Button1.PerformClick()
                              f.Tdong.Text = "9"
                              f.Bthuchien.PerformClick()
+                             f.Tdong.Text = ""
+                             f.Bthuchien.PerformClick()
                              f.Bthoat.PerformClick()
                          End Sub)
         Bam(c.Bkhaithac)
-        Assert.AreEqual({"Đã thực hiện xong!", "Tên file không hợp lệ!", "Chưa chọn đúng cột cần khai thác!"}, Thongbao)
+        Assert.AreEqual({"Đã thực hiện xong!", "Tên file không hợp lệ!", "Chưa chọn đúng cột cần khai thác!", "Chưa chọn đúng cột cần khai thác!"}, Thongbao)
         Dim bang As List(Of IDictionary(Of String, Object)) = MiniExcel.Query(Thumuc & "/ketqua.xlsx", True, "tonghop").Cast(Of IDictionary(Of String, Object)).ToList()
         Assert.AreEqual({"01/Huyện An Bình/11/5/0/0", "02/Huyện Phú Yên/20/0/0/0", "03/Thị xã Sơn Tây/0/0/7/0"}, bang.Select(Function(r) String.Join("/", r.Values)))
     End Sub

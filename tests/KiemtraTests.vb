@@ -37,6 +37,9 @@ Public Class KiemtraTests
         Bang("0321", "insert into tdata(dv,dong,C3,C4,C5,C6,C7,C8) values ('01',1,9,1,1,1,1,1),('02',1,8,1,1,1,1,1)")
         Dim c As Chinh = Mo("3", "2021", 1)
         Khi(Of kiemtra)(Sub(f)
+                            ' Before the grid is loaded there is no row to save or delete.
+                            f.Button3.PerformClick()
+                            f.Button4.PerformClick()
                             f.Button5.PerformClick()
                             f.dluoi.CurrentCell = f.dluoi.Rows(0).Cells(0)
                             f.dluoi.Rows(0).Cells(2).Value = 12
@@ -48,10 +51,22 @@ Public Class KiemtraTests
                             f.dluoi.CurrentCell = f.dluoi.Rows(1).Cells(0)
                             f.Button4.PerformClick()
                             Assert.AreEqual(2, CType(f.dluoi.DataSource, DataTable).Rows.Count)
+                            Assert.AreEqual({"01/1/12.0/1.0", "03/2/0.0/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C8 from tdata order by id"))
+                            ' A save or delete that the file refuses is told as such, not as done.
+                            Bang("0321", "create trigger khoa1 before update on tdata begin select raise(abort, 'khoa'); end; create trigger khoa2 before delete on tdata begin select raise(abort, 'khoa'); end")
+                            f.Button3.PerformClick()
+                            f.Button4.PerformClick()
+                            Bang("0321", "drop trigger khoa1; drop trigger khoa2")
+                            f.Button4.PerformClick()
+                            f.Button4.PerformClick()
+                            ' The last record deleted leaves the grid empty.
+                            Assert.AreEqual(0, CType(f.dluoi.DataSource, DataTable).Rows.Count)
+                            f.Button4.PerformClick()
                             f.Button2.PerformClick()
                         End Sub)
         Bam(c.Bkiemtra)
-        Assert.AreEqual({"01/1/12.0/1.0", "03/2/0.0/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C8 from tdata order by id"))
-        Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!"}, Thongbao)
+        Assert.IsEmpty(Bang("0321", "select dv from tdata"))
+        Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!", "Dữ liệu chưa hợp lệ!", "Dữ liệu chưa hợp lệ!",
+                         "Một bản ghi đã xóa!", "Một bản ghi đã xóa!"}, Thongbao)
     End Sub
 End Class

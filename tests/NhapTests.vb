@@ -19,11 +19,16 @@ Public Class NhapTests
                          Assert.IsFalse(f.TextBox3.Enabled)
                          f.TextBox1.Text = "10"
                          f.TextBox2.Text = "4"
+                         ' A save that the file refuses is told, and leaves the form able to save.
+                         Bang("0321", "create trigger khoa before insert on tdata begin select raise(abort, 'khoa'); end")
+                         f.Bghi.PerformClick()
+                         Assert.AreEqual({"Dữ liệu chưa hợp lệ!"}, Thongbao)
+                         Bang("0321", "drop trigger khoa")
                          f.Bghi.PerformClick()
                          ' The record just saved is the one shown, not taken for another.
                          f.Tdong.Focus()
                          f.TextBox1.Focus()
-                         Assert.IsEmpty(Thongbao)
+                         Assert.AreEqual(1, Thongbao.Count)
                          f.TextBox1.Text = "11"
                          f.Bghi.PerformClick()
                          Assert.AreEqual({"01", "11"}, {f.dv.Text, f.TextBox1.Text})
@@ -121,6 +126,10 @@ Public Class NhapThaoTacTests
                          Assert.AreEqual("30", f.TextBox1.Text)
                          f.Forward.PerformClick()
                          Assert.AreEqual({"Bản ghi đầu!", "Bản ghi cuối!"}, Thongbao)
+                         Bang("0321", "create trigger khoa before delete on tdata begin select raise(abort, 'khoa'); end")
+                         f.Bxoa.PerformClick()
+                         Assert.AreEqual("Dữ liệu chưa hợp lệ!", Thongbao.Last)
+                         Bang("0321", "drop trigger khoa")
                          f.Bxoa.PerformClick()
                          Assert.AreEqual("10", f.TextBox1.Text)
                          f.Forward.PerformClick()
@@ -154,8 +163,20 @@ Public Class NhapThaoTacTests
                          f.dluoi.CurrentCell = f.dluoi.Rows(3).Cells(0)
                          f.Button2.PerformClick()
                          f.dluoi.CurrentCell = f.dluoi.Rows(2).Cells(0)
+                         Bang("0321", "create trigger khoa before delete on tdata begin select raise(abort, 'khoa'); end")
                          f.Button3.PerformClick()
-                         f.dluoi.CurrentCell = f.dluoi.Rows(0).Cells(0)
+                         Bang("0321", "drop trigger khoa")
+                         f.dluoi.CurrentCell = f.dluoi.Rows(2).Cells(0)
+                         f.Button3.PerformClick()
+                         ' A filter that matches no row leaves nothing to save or delete, and the
+                         ' way back still open.
+                         f.ldv.Focus()
+                         f.ldv.Text = "0'1"
+                         f.ldong.Text = "x"
+                         f.Button1.PerformClick()
+                         Assert.AreEqual(0, CType(f.dluoi.DataSource, DataTable).DefaultView.Count)
+                         f.Button2.PerformClick()
+                         f.Button3.PerformClick()
                          f.bthungt.PerformClick()
                          Assert.IsFalse(f.thung.Visible)
                          Assert.AreEqual("10", f.TextBox1.Text)
@@ -163,6 +184,6 @@ Public Class NhapThaoTacTests
                      End Sub)
         Bam(c.Bnhap)
         Assert.AreEqual({"01/1/10.0/1.0", "01/2/25.0/2.0", "03/1/7.0/0.0"}, Bang("0321", "select dv||'/'||dong||'/'||C3||'/'||C4 from tdata order by id"))
-        Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Một bản ghi đã xóa!"}, Thongbao)
+        Assert.AreEqual({"Một bản ghi đã được cập nhật!", "Một bản ghi đã được cập nhật!", "Dữ liệu chưa hợp lệ!", "Một bản ghi đã xóa!"}, Thongbao)
     End Sub
 End Class
