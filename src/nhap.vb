@@ -128,8 +128,8 @@ Public Class nhap
     End Sub
 
     Private Sub txt_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-        ' Chr(8) is backspace, which stays allowed so digits can be deleted.
-        If e.KeyChar <> Chr(8) Then
+        ' Backspace stays allowed so digits can be deleted.
+        If e.KeyChar <> ChrW(Keys.Back) Then
             If Not System.Char.IsNumber(e.KeyChar) Then e.Handled = True
         End If
     End Sub
@@ -468,7 +468,6 @@ Public Class nhap
             giatri.Add(row.Cells(0).Value.ToString)
             ttmp = ttmp & ",?"
             giatri.Add(row.Cells(1).Value.ToString)
-            slcot = _sltruong + 2
             For sh = 3 To slcot
                 ' On insert, empty grid cells are stored as "0", the same rule Bghi_Click applies
                 ' to empty text boxes.
