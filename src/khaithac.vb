@@ -154,8 +154,8 @@ Public Class khaithac
         Else
             thung.Visible = False
             ReportViewer1.Visible = True
-            For dong As Integer = 3 To _sltruong + 2
-                sql = sql & ",sum(dulieu.C" & dong.ToString & ") as C" & dong.ToString
+            For cot As Integer = 3 To _sltruong + 2
+                sql = sql & ",sum(dulieu.C" & cot.ToString & ") as C" & cot.ToString
             Next
             sql = sql + sql1
             Dim tsDataTable1 As New DataTable
