@@ -9,7 +9,6 @@ Public Class kiemtra
         thloi()
 
         Dim cn As OleDbConnection = New System.Data.OleDb.OleDbConnection
-        Dim cmd As OleDbCommand = New OleDbCommand
         Dim da As OleDbDataAdapter = New OleDbDataAdapter
         Dim ds As New DataTable
         cn = New OleDbConnection(_fdata)
@@ -49,7 +48,6 @@ Public Class kiemtra
 
         da.Dispose()
         ds.Dispose()
-        cmd.Dispose()
         cn.Close()
 
         loadluoi()
@@ -185,10 +183,8 @@ Public Class kiemtra
             For i As Integer = 3 To _sltruong + 2
                 ' Blank value cells are stored as 0 on insert.
                 If dr.Cells(i - 1).Value.ToString = Nothing Then
-                    g = "0"
                     pars.Add(0)
                 Else
-                    g = dr.Cells(i - 1).Value.ToString
                     pars.Add(dr.Cells(i - 1).Value)
                 End If
                 sqlS = sqlS & ",?"
